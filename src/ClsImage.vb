@@ -7,7 +7,7 @@ Imports System.Drawing.Drawing2D
 Public Class ClsImage
     Inherits Control
 
-    Public OutPutPath As String
+    Public OutPutPath As String = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
     Dim Border_Color As Color
 
     Dim Color1 As Color
@@ -121,6 +121,7 @@ Public Class ClsImage
             ' PaintLayover must run first because it creates the colour-named folder. File.Copy
             ' throws if the destination folder does not exist yet.
             ProcessFiles(Path)
+            OutPutPath = Path
         Else
             MsgBox("no image")
         End If

@@ -15,6 +15,7 @@ Public Class Form1
         fbd.SelectedPath = c.OutPutPath
         If fbd.ShowDialog() = Windows.Forms.DialogResult.OK Then
             c.OutPut(fbd.SelectedPath)
+            Label1.Text = c.OutPutPath
         End If
     End Sub
 
