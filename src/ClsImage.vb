@@ -192,7 +192,7 @@ Public Class ClsImage
         End If
         ' Files land in <path>\<Color1.Name>\Images\<Name>.png. A colour that is not a named
         ' colour gives a hex ARGB name instead.
-        FinalBitmap.Save(path & "\" & Color1.Name & "\Images\" & Name + ".png", Imaging.ImageFormat.Png)
+        FinalBitmap.Save(IO.Path.Combine(path, Color1.Name, "Images", Name + ".png"), Imaging.ImageFormat.Png)
     End Sub
 
     Private Sub ProcessFiles(ByVal Path As String)
