@@ -35,7 +35,7 @@ Public Class ClsImage
         Dim BGBrush As LinearGradientBrush
 
         Dim BGRect As New Rectangle(0 + 0, 0 + 240, 1010 + 0, 640 + 0)
-        BGBrush = New LinearGradientBrush(BGRect, BG2, BG1, LinearGradientMode.Vertical)
+        BGBrush = New LinearGradientBrush(BGRect, BG1, BG2, LinearGradientMode.Vertical)
 
         GFX.FillRectangle(BGBrush, 0 + 0, 0 + 240, 4, 400)
 

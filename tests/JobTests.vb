@@ -47,7 +47,8 @@ Public Class JobTests
         AssertNear(Color.Blue, b.GetPixel(500, 50))
         AssertNear(Color.Red, b.GetPixel(500, 637))
         AssertNear(Color.Lime, b.GetPixel(256, 400))
-        ' The background strip blends both background colours.
+        ' The background strip runs from the top colour down, blending both.
+        AssertNear(Color.Red, b.GetPixel(1, 250))
         Dim strip As Color = b.GetPixel(1, 440)
         Assert.True(strip.R > 60 AndAlso strip.B > 60, strip.ToString())
     End Sub
