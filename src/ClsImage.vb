@@ -82,10 +82,20 @@ Public Class ClsImage
             GFX.DrawImage(IMG, Rect)
         End If
 
+        GFX.Dispose()
+        BGBrush.Dispose()
+        BorderPen1.Dispose()
+        SideBarBrush1.Dispose()
+        StatusBrush.Dispose()
+        LoginBrush.Dispose()
+        HeaderBrush.Dispose()
+        Dim OldImage As Drawing.Image = OutPutImage
         OutPutImage = FinalBitmap
 
         ' This always writes to the default Form1 instance, whichever form hosts this control.
         Form1.PB.Image = FinalBitmap
+        ' The mock-up this control drew before is shown and sliced no more.
+        If OldImage IsNot Nothing Then OldImage.Dispose()
     End Sub
     Private Sub Curve(ByVal g As Graphics)
         Dim BorderPen1 As New Pen(Color.FromArgb(220, Border_Color), 2)
@@ -111,6 +121,9 @@ Public Class ClsImage
         '_______________________
         Dim bm As New LinearGradientBrush(path1.GetBounds(), Color2, Color1, LinearGradientMode.Vertical)
         g.FillPath(bm, path1)
+        bm.Dispose()
+        path1.Dispose()
+        BorderPen1.Dispose()
         '___________________________
     End Sub
     Public Sub OutPut(ByVal Path As String)
@@ -193,6 +206,8 @@ Public Class ClsImage
         ' Files land in <path>\<Color1.Name>\Images\<Name>.png. A colour that is not a named
         ' colour gives a hex ARGB name instead.
         FinalBitmap.Save(IO.Path.Combine(path, Color1.Name, "Images", Name + ".png"), Imaging.ImageFormat.Png)
+        GFX.Dispose()
+        FinalBitmap.Dispose()
     End Sub
 
     Private Sub ProcessFiles(ByVal Path As String)
