@@ -21,7 +21,7 @@ Public Class ClsImage
 
     Public Sub DrawTopImageToBitmap()
 
-        Dim MainRect As New Rectangle(10 + 0, 0 + 40, 1000 + 0, 600 + 0)
+        Dim MainRect As New Rectangle(10, 40, 1000, 600)
         Dim FinalBitmap As New Bitmap(1020, 660)
         ' This changes only the DPI stored with the bitmap, not its 1020x660 pixel size.
         FinalBitmap.SetResolution(2400, 3600)
@@ -34,33 +34,33 @@ Public Class ClsImage
         'BG
         Dim BGBrush As LinearGradientBrush
 
-        Dim BGRect As New Rectangle(0 + 0, 0 + 240, 1010 + 0, 640 + 0)
+        Dim BGRect As New Rectangle(0, 240, 1010, 640)
         BGBrush = New LinearGradientBrush(BGRect, BG1, BG2, LinearGradientMode.Vertical)
 
-        GFX.FillRectangle(BGBrush, 0 + 0, 0 + 240, 4, 400)
+        GFX.FillRectangle(BGBrush, 0, 240, 4, 400)
 
         '-------------------------------------
         Dim BorderPen1 As New Pen(Color.FromArgb(220, Border_Color), 2)
 
-        Dim SideBarRect1 As New Rectangle(10 + 0, 184 + 0, 250 + 0, 432 + 0)
+        Dim SideBarRect1 As New Rectangle(10, 184, 250, 432)
         Dim SideBarBrush1 As LinearGradientBrush
         SideBarBrush1 = New LinearGradientBrush(SideBarRect1, Color1, Color2, LinearGradientMode.Horizontal)
 
         GFX.FillPath(SideBarBrush1, ClsRectangle.RoundedRect(SideBarRect1, 5, 2, ClsRectangle.Corner.None))
-        GFX.DrawLine(BorderPen1, 10 + 246, 184 + 0, 10 + 246, 615 + 0)
+        GFX.DrawLine(BorderPen1, 10 + 246, 184, 10 + 246, 615)
 
         ' Curve draws after the sidebar, so the curved tab covers any overlap. The status bar,
         ' header and login bar are painted after it, so they cover the tab where they overlap.
         Curve(GFX)
 
-        Dim StatusRect As New Rectangle(10 + 0, 615 + 0, 1000 + 0, 25 + 0)
+        Dim StatusRect As New Rectangle(10, 615, 1000, 25)
         Dim StatusBrush As New LinearGradientBrush(StatusRect, Color2, Color1, LinearGradientMode.Vertical)
 
         GFX.FillPath(StatusBrush, ClsRectangle.RoundedRect(StatusRect, 5, 2, ClsRectangle.Corner.BottomLeft Or ClsRectangle.Corner.BottomRight))
-        GFX.DrawLine(BorderPen1, 12 + 0, 615 + 0, 1000 + 8, 615 + 0)
+        GFX.DrawLine(BorderPen1, 12, 615, 1000 + 8, 615)
 
 
-        Dim LoginRect As New Rectangle(10 + 2, 160 + 0, 1000 - 5 + 0, 25 + 0)
+        Dim LoginRect As New Rectangle(10 + 2, 160, 1000 - 5, 25)
         Dim LoginBrush As New LinearGradientBrush(LoginRect, Color2, Color1, LinearGradientMode.Vertical)
 
         Dim OutsideShapeRect As New Rectangle(10, 40, 1000, 222)
@@ -141,44 +141,44 @@ Public Class ClsImage
     End Sub
 
     Private Sub PaintLayover(ByVal Orig As Bitmap, ByVal Path As String)
-        Dim HeaderLeftRect As New Rectangle(10 + 0, 0 + 0, 5 + 0, 158 + 0)
+        Dim HeaderLeftRect As New Rectangle(10, 0, 5, 158)
         ProcessRectangle("HeaderLeft", HeaderLeftRect, Orig, Path)
-        Dim HeaderLogoRect As New Rectangle(16 + 0, 0 + 0, 243 + 0, 158 + 0)
+        Dim HeaderLogoRect As New Rectangle(16, 0, 243, 158)
         ProcessRectangle("HeaderLogo", HeaderLogoRect, Orig, Path)
-        Dim HeaderRect As New Rectangle(580 + 0, 0 + 0, 1 + 0, 158 + 0)
+        Dim HeaderRect As New Rectangle(580, 0, 1, 158)
         ProcessRectangle("Header", HeaderRect, Orig, Path)
-        Dim HeaderRightRect As New Rectangle(1005 + 0, 0 + 0, 5 + 0, 158 + 0)
+        Dim HeaderRightRect As New Rectangle(1005, 0, 5, 158)
         ProcessRectangle("HeaderRight", HeaderRightRect, Orig, Path)
 
-        Dim TitleBarLeftRect As New Rectangle(10 + 0, 159 + 0, 5 + 0, 27 + 0)
+        Dim TitleBarLeftRect As New Rectangle(10, 159, 5, 27)
         ProcessRectangle("TitleBarLeft", TitleBarLeftRect, Orig, Path)
-        Dim TitleBarRect As New Rectangle(580 + 0, 159 + 0, 1 + 0, 27 + 0)
+        Dim TitleBarRect As New Rectangle(580, 159, 1, 27)
         ProcessRectangle("TitleBar", TitleBarRect, Orig, Path)
-        Dim TitleBarRightRect As New Rectangle(1005 + 0, 159 + 0, 5 + 0, 27 + 0)
+        Dim TitleBarRightRect As New Rectangle(1005, 159, 5, 27)
         ProcessRectangle("TitleBarRight", TitleBarRightRect, Orig, Path)
 
-        Dim StatusLeftRect As New Rectangle(10 + 0, 614 + 0, 5 + 0, 25 + 0)
+        Dim StatusLeftRect As New Rectangle(10, 614, 5, 25)
         ProcessRectangle("StatusLeft", StatusLeftRect, Orig, Path)
-        Dim StatusRect As New Rectangle(580 + 0, 614 + 0, 1 + 0, 25 + 0)
+        Dim StatusRect As New Rectangle(580, 614, 1, 25)
         ProcessRectangle("Status", StatusRect, Orig, Path)
-        Dim StatusRightRect As New Rectangle(1005 + 0, 614 + 0, 5 + 0, 25 + 0)
+        Dim StatusRightRect As New Rectangle(1005, 614, 5, 25)
         ProcessRectangle("StatusRight", StatusRightRect, Orig, Path)
 
-        Dim SideBarRect As New Rectangle(10 + 0, 200 + 0, 248 + 0, 1 + 0)
+        Dim SideBarRect As New Rectangle(10, 200, 248, 1)
         ProcessRectangle("SideBar", SideBarRect, Orig, Path)
-        Dim SideBarRightRect As New Rectangle(1005 + 0, 200 + 0, 5 + 0, 1 + 0)
+        Dim SideBarRightRect As New Rectangle(1005, 200, 5, 1)
         ProcessRectangle("SideBarRight", SideBarRightRect, Orig, Path)
 
-        Dim LoginBarRect As New Rectangle(800 + 0, 187 + 0, 1 + 0, 40 + 0)
+        Dim LoginBarRect As New Rectangle(800, 187, 1, 40)
         ProcessRectangle("LoginBar", LoginBarRect, Orig, Path)
         ' This 40x40 square at x 620, y 187 covers the S-curve drawn by Curve, so moving those
         ' arcs means moving this slice too.
-        Dim LoginBarCorner As New Rectangle(620 + 0, 187 + 0, 40 + 0, 40 + 0)
+        Dim LoginBarCorner As New Rectangle(620, 187, 40, 40)
         ProcessRectangle("LoginBarCorner", LoginBarCorner, Orig, Path)
-        Dim LoginBarRightRect As New Rectangle(1005 + 0, 180 + 0, 5 + 0, 1 + 0)
+        Dim LoginBarRightRect As New Rectangle(1005, 180, 5, 1)
         ProcessRectangle("LoginBarRight", LoginBarRightRect, Orig, Path)
 
-        Dim BGRect As New Rectangle(1 + 0, 220 + 0, 1 + 0, 300 + 0)
+        Dim BGRect As New Rectangle(1, 220, 1, 300)
         ProcessRectangle("BG", BGRect, Orig, Path)
     End Sub
 
