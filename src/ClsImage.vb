@@ -213,13 +213,12 @@ Public Class ClsImage
     Private Sub ProcessFiles(ByVal Path As String)
         If IO.File.Exists(Application.StartupPath & "\Table Template.txt") Then
             ' Overwrite is on, so exporting the same colour again replaces the earlier copy.
-            IO.File.Copy(Application.StartupPath & "\Table Template.txt", Path & "\" + Color1.Name.ToString() + "\Table Template.txt", True)
+            IO.File.Copy(Application.StartupPath & "\Table Template.txt", Path & "\" + Color1.Name + "\Table Template.txt", True)
         End If
 
         If IO.File.Exists(Application.StartupPath & "\Template.css") Then
-            Dim s As String = Application.StartupPath & "\Template.css"
             ' The stylesheet is renamed after the main colour, matching its folder.
-            IO.File.Copy(s, Path & "\" + Color1.Name.ToString() + "\" + Color1.Name.ToString() + ".css", True)
+            IO.File.Copy(Application.StartupPath & "\Template.css", Path & "\" + Color1.Name + "\" + Color1.Name + ".css", True)
         End If
     End Sub
 
