@@ -119,9 +119,9 @@ Public Class ClsImage
         '_______________________________________________
 
         '_______________________
-        Dim bm As New LinearGradientBrush(path1.GetBounds(), Color2, Color1, LinearGradientMode.Vertical)
-        g.FillPath(bm, path1)
-        bm.Dispose()
+        Dim CurveBrush As New LinearGradientBrush(path1.GetBounds(), Color2, Color1, LinearGradientMode.Vertical)
+        g.FillPath(CurveBrush, path1)
+        CurveBrush.Dispose()
         path1.Dispose()
         BorderPen1.Dispose()
         '___________________________
